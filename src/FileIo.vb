@@ -192,7 +192,7 @@ Module FileIo
         Strsql = "Insert or replace into [Rtext] Values ('" & Ky & "', @bt)"
         Cmd.CommandText = Strsql
         ' The RTF goes in as a binary parameter, so its content needs no quoting.
-        Cmd.Parameters.Add("@Bt", DbType.Binary, Bt.Length).Value = Bt
+        Cmd.Parameters.Add("@bt", DbType.Binary, Bt.Length).Value = Bt
         Cmd.ExecuteNonQuery()
         Cmd.Dispose()
 
@@ -212,7 +212,7 @@ Module FileIo
             ' Called with no buffer, GetBytes returns the blob length, which sizes the array
             ' below.
             Dim byteCount As Long = Dr.GetBytes(Dr.GetOrdinal("Text"), 0, Bt, 0, 0)
-            ReDim Bt(0 To CType(byteCount, Int32))
+            ReDim Bt(0 To CType(byteCount, Int32) - 1)
             Dr.GetBytes(1, 0, Bt, 0, CType(byteCount, Int32))
             LoadRtf = System.Text.Encoding.Default.GetString(Bt)
         End If
@@ -441,7 +441,7 @@ Module FileIo
             If CType(Params(3), Boolean) AndAlso CType(Params(5), Integer) > 1 Then
                 Dim i4 As Integer = 0
                 Do
-                    MainForm.Lv.Items(Ln).SubItems(i4).BackColor = ColorTranslator.FromHtml(TypeCol(pr1))
+                    MainForm.Lv.Items(Ln).SubItems(i4).BackColor = ColorTranslator.FromHtml(PriorCol(pr1))
                     i4 += 1
                 Loop Until i4 > 8
             End If
@@ -449,8 +449,8 @@ Module FileIo
             If CType(Params(0), Boolean) AndAlso CType(Params(2), Integer) = 0 Then MainForm.Lv.Items(Ln).SubItems(2).BackColor = ColorTranslator.FromHtml(TypeCol(tp1))
             If CType(Params(0), Boolean) AndAlso CType(Params(2), Integer) = 1 Then MainForm.Lv.Items(Ln).SubItems(1).BackColor = ColorTranslator.FromHtml(TypeCol(tp1))
 
-            If CType(Params(3), Boolean) AndAlso CType(Params(5), Integer) = 0 Then MainForm.Lv.Items(Ln).SubItems(5).BackColor = ColorTranslator.FromHtml(TypeCol(pr1))
-            If CType(Params(3), Boolean) AndAlso CType(Params(5), Integer) = 1 Then MainForm.Lv.Items(Ln).SubItems(1).BackColor = ColorTranslator.FromHtml(TypeCol(pr1))
+            If CType(Params(3), Boolean) AndAlso CType(Params(5), Integer) = 0 Then MainForm.Lv.Items(Ln).SubItems(5).BackColor = ColorTranslator.FromHtml(PriorCol(pr1))
+            If CType(Params(3), Boolean) AndAlso CType(Params(5), Integer) = 1 Then MainForm.Lv.Items(Ln).SubItems(1).BackColor = ColorTranslator.FromHtml(PriorCol(pr1))
 
             ' Overdue end dates are shown in red. Otherwise the end date uses the start date's
             ' colour.

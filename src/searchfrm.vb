@@ -23,7 +23,7 @@ Public Class searchfrm
         Cmd.Parameters.AddWithValue("@ky", Ky)
         Dim DtRd As SQLiteDataReader = Cmd.ExecuteReader
         DtRd.Read()
-        If DtRd.HasRows Then
+        If DtRd.HasRows AndAlso (Not CurView.Checked OrElse DtRd("NodeId") = MainForm.Tv.SelectedNode.Name) Then
             If DtRd(1) IsNot Nothing Then
                 Lv.Items.Add(DtRd("Text"))
                 Dim fnd = MainForm.Tv.Nodes.Find((DtRd("NodeId")), True)
@@ -48,7 +48,7 @@ Public Class searchfrm
         ' The % wildcards make this a substring match; a typed % or _ also acts as a wildcard.
         Cmd.Parameters.AddWithValue("@txt", "%" & Txt.Text & "%")
         Dim DtRd As SQLiteDataReader = Cmd.ExecuteReader
-        While DtRd.Read
+        While SrchTeur.Checked AndAlso DtRd.Read
             If CurView.Checked Then
                 ' Exact key match keeps only tasks of the selected node itself, not its children,
                 ' and needs a selected node.
@@ -80,7 +80,7 @@ Public Class searchfrm
         DtRd = Cmd.ExecuteReader
         ' The RichTextBox turns stored RTF into plain text, so formatting codes are not matched.
         Dim rt As New RichTextBox
-        While DtRd.Read
+        While SrchMark.Checked AndAlso DtRd.Read
             If DtRd.HasRows Then
                 If Not DtRd(1) Is Nothing Then
                     rt.Rtf = LoadRtf(DtRd(0))
@@ -88,7 +88,7 @@ Public Class searchfrm
                     ' Option Compare Text.
                     If rt.Text.Contains(Txt.Text) Then
                         SetLvExtra(DtRd(0), cnt)
-                        cnt += 1
+                        cnt = Lv.Items.Count
                     End If
                 End If
             End If
