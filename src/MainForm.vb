@@ -250,6 +250,12 @@ Public Class MainForm
             If s.MyPrm <> "" Then FocusTask(s.MyPrm)
         End Using
     End Sub
+
+    Private Sub HelpMenu_Click(sender As Object, e As EventArgs) Handles HelpMenu.Click
+        Using h As New Help
+            h.ShowDialog(Me)
+        End Using
+    End Sub
 #End Region
 
 #Region "הערות"
