@@ -22,6 +22,10 @@ Module TestApp
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             f.Close()
         Next
+        ' FileIo leaves some readers open: until they are finalized the closed connection keeps a
+        ' lock on the file.
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
         Dim m As MainForm = Gtd.My.MyProject.Forms.MainForm
         m.DbName = IO.Path.Combine(Folder, "Gtd")
         m.Show()
