@@ -430,15 +430,15 @@ Module FileIo
             ' Params(0) and Params(3) switch colouring by type and by priority. Params(2) and
             ' Params(5) choose where it goes: 0 is the type or priority column, 1 is the text
             ' column, and above 1 is the whole row. Priority is applied after type, so it wins
-            ' when both apply.
-            If CType(Params(0), Boolean) AndAlso CType(Params(2), Integer) > 1 Then
+            ' when both apply. A type or priority that is no longer in its table gets no colour.
+            If tp1 > -1 AndAlso CType(Params(0), Boolean) AndAlso CType(Params(2), Integer) > 1 Then
                 Dim i2 As Integer = 0
                 Do
                     MainForm.Lv.Items(Ln).SubItems(i2).BackColor = ColorTranslator.FromHtml(TypeCol(tp1))
                     i2 += 1
                 Loop Until i2 > 8
             End If
-            If CType(Params(3), Boolean) AndAlso CType(Params(5), Integer) > 1 Then
+            If pr1 > -1 AndAlso CType(Params(3), Boolean) AndAlso CType(Params(5), Integer) > 1 Then
                 Dim i4 As Integer = 0
                 Do
                     MainForm.Lv.Items(Ln).SubItems(i4).BackColor = ColorTranslator.FromHtml(PriorCol(pr1))
@@ -446,11 +446,11 @@ Module FileIo
                 Loop Until i4 > 8
             End If
 
-            If CType(Params(0), Boolean) AndAlso CType(Params(2), Integer) = 0 Then MainForm.Lv.Items(Ln).SubItems(2).BackColor = ColorTranslator.FromHtml(TypeCol(tp1))
-            If CType(Params(0), Boolean) AndAlso CType(Params(2), Integer) = 1 Then MainForm.Lv.Items(Ln).SubItems(1).BackColor = ColorTranslator.FromHtml(TypeCol(tp1))
+            If tp1 > -1 AndAlso CType(Params(0), Boolean) AndAlso CType(Params(2), Integer) = 0 Then MainForm.Lv.Items(Ln).SubItems(2).BackColor = ColorTranslator.FromHtml(TypeCol(tp1))
+            If tp1 > -1 AndAlso CType(Params(0), Boolean) AndAlso CType(Params(2), Integer) = 1 Then MainForm.Lv.Items(Ln).SubItems(1).BackColor = ColorTranslator.FromHtml(TypeCol(tp1))
 
-            If CType(Params(3), Boolean) AndAlso CType(Params(5), Integer) = 0 Then MainForm.Lv.Items(Ln).SubItems(5).BackColor = ColorTranslator.FromHtml(PriorCol(pr1))
-            If CType(Params(3), Boolean) AndAlso CType(Params(5), Integer) = 1 Then MainForm.Lv.Items(Ln).SubItems(1).BackColor = ColorTranslator.FromHtml(PriorCol(pr1))
+            If pr1 > -1 AndAlso CType(Params(3), Boolean) AndAlso CType(Params(5), Integer) = 0 Then MainForm.Lv.Items(Ln).SubItems(5).BackColor = ColorTranslator.FromHtml(PriorCol(pr1))
+            If pr1 > -1 AndAlso CType(Params(3), Boolean) AndAlso CType(Params(5), Integer) = 1 Then MainForm.Lv.Items(Ln).SubItems(1).BackColor = ColorTranslator.FromHtml(PriorCol(pr1))
 
             ' Overdue end dates are shown in red. Otherwise the end date uses the start date's
             ' colour.

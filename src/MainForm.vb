@@ -74,6 +74,7 @@ Public Class MainForm
         End If
         e.Node.Text = e.Label
         savenodes(Tv.Nodes)
+        ShowTasks()
     End Sub
 
     Private Sub DelBranch_Click(sender As Object, e As EventArgs) Handles DelBranch.Click
@@ -222,11 +223,14 @@ Public Class MainForm
         ShowTasks()
     End Sub
 
-    ' A ticked task is done: SetlvItem restyles it and the list is saved.
+    ' A ticked task is done: SetlvItem restyles it and the list is saved. Mono ticks the row itself
+    ' on a double-click, which opens the task instead: that tick is taken back.
     Private Sub Lv_ItemChecked(sender As Object, e As ItemCheckedEventArgs) Handles Lv.ItemChecked
         If Buzy Then Exit Sub
         Dim r As ListViewItem = e.Item
         Buzy = True
+        If DblClick Then r.Checked = Not r.Checked
+        DblClick = False
         SetlvItem(r.Index, CInt(r.Checked), r.SubItems(1).Text, r.SubItems(2).Text, r.SubItems(3).Text, r.SubItems(4).Text, r.SubItems(5).Text,
                   r.SubItems(6).Text, r.SubItems(7).Text, r.SubItems(8).Text, r.ImageIndex, r.Tag, r.SubItems(1).Tag)
         SaveLvItems(Tv.SelectedNode.Name, Lv)
@@ -237,11 +241,6 @@ Public Class MainForm
     ' A double-click opens the task for editing and leaves its check box as it was.
     Private Sub Lv_MouseDown(sender As Object, e As MouseEventArgs) Handles Lv.MouseDown
         DblClick = e.Clicks > 1
-    End Sub
-
-    Private Sub Lv_ItemCheck(sender As Object, e As ItemCheckEventArgs) Handles Lv.ItemCheck
-        If DblClick Then e.NewValue = e.CurrentValue
-        DblClick = False
     End Sub
 
     Private Sub SearchTask_Click(sender As Object, e As EventArgs) Handles SearchTask.Click

@@ -103,7 +103,8 @@ Public Class TaskEdit
         ' שימור הבחירה הנוכחית
         Dim ind As Integer
         ' The index is read before Clear, which resets it to -1. It is restored by position, not
-        ' by text, so it selects whatever entry now sits there.
+        ' by text, so it selects whatever entry now sits there, or the last one when the list got
+        ' shorter.
         ind = Prior.SelectedIndex
         ' ריענון תוכן הרשימה העליונה 
         Prior.Items.Clear()
@@ -111,7 +112,7 @@ Public Class TaskEdit
             Prior.Items.Add(rec)
         Next
         ' החזרת הבחירה שנשמרה
-        Prior.SelectedIndex = ind
+        Prior.SelectedIndex = Math.Min(ind, Prior.Items.Count - 1)
     End Sub
 
     ' פונקציה להצגה וטיפול בעדכון הטבלה של סוגי המשימות
@@ -131,7 +132,7 @@ Public Class TaskEdit
             Type.Items.Add(rec)
         Next
         ' החזרת הבחירה שנשמרה
-        Type.SelectedIndex = ind
+        Type.SelectedIndex = Math.Min(ind, Type.Items.Count - 1)
     End Sub
 
     ' טיפול בשפת ההקלדה במעבר בין השדות

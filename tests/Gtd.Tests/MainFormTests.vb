@@ -103,4 +103,30 @@ Public Class MainFormTests
         Assert.NotEqual(Color.Red, m.Lv.Items(1).SubItems(4).ForeColor)
         Assert.Equal("פתוחות: 2   בוצעו: 1   באיחור: 1", m.Sikum.Text)
     End Sub
+
+    ' Mono ticks the row itself on the second MouseDown of a double-click, which opens the task.
+    <Fact>
+    Sub DoubleClickLeavesTheTaskOpenAndAClickTicksIt()
+        Dim m = StartNew()
+        m.AddRoot.PerformClick()
+        AddTask(m, "דוח רבעוני", Today)
+        Dim OnMouseDown = GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        For Each Clicks In {2, 1}
+            OnMouseDown.Invoke(m.Lv, {New MouseEventArgs(MouseButtons.Left, Clicks, 5, 5, 0)})
+            m.Lv.Items(0).Checked = True
+            Assert.Equal(Clicks = 1, m.Lv.Items(0).Checked)
+            m = Restart()
+            Assert.Equal(Clicks = 1, m.Lv.Items(0).Checked)
+        Next
+    End Sub
+
+    <Fact>
+    Sub TheHeaderNamesTheBranchAsItIsNamed()
+        Dim m = StartNew()
+        m.AddRoot.PerformClick()
+        Dim n = m.Tv.SelectedNode
+        Dim OnAfterLabelEdit = GetType(TreeView).GetMethod("OnAfterLabelEdit", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        OnAfterLabelEdit.Invoke(m.Tv, {New NodeLabelEditEventArgs(n, "Work")})
+        Assert.Equal("מציג Work - אין משימות, לחץ על הוספת משימה למשימה חדשה", m.Koteret.Text)
+    End Sub
 End Class
