@@ -49,7 +49,7 @@ Module FileIo
         Dim Strsql As String
 
         MainForm.Buzy = True
-        If Not My.Computer.FileSystem.FileExists(MainForm.DbName) Then MainForm.DbName = My.Computer.FileSystem.CurrentDirectory & "\" & MainForm.ProjName
+        If Not My.Computer.FileSystem.FileExists(MainForm.DbName & ".Db") Then MainForm.DbName = My.Computer.FileSystem.CurrentDirectory & "\" & MainForm.ProjName
         ' The ".Db" extension is added here, so DbName holds the path without it.
         MyCon.ConnectionString = "Data Source=" & MainForm.DbName & ".Db;"
 
@@ -113,7 +113,15 @@ Module FileIo
         End Try
         ' DoInsert writes a parent before recursing into its children. Loadtree attaches each row
         ' to a parent already in the tree, so it depends on rows coming back in that order.
-        DoInsert(Cmd, nodes)
+        Try
+            DoInsert(Cmd, nodes)
+        Catch
+            ' As in SaveLvItems, a failed insert rolls the tree back and ends the transaction.
+            Cmd.CommandText = "ROLLBACK TRANSACTION;"
+            Cmd.ExecuteNonQuery()
+            Cmd.Dispose()
+            Throw
+        End Try
         Cmd.CommandText = "COMMIT TRANSACTION;"
         Cmd.ExecuteNonQuery()
         Cmd.Dispose()
@@ -207,7 +215,11 @@ Module FileIo
         Cmd.CommandText = Strsql
         Dim Dr As SQLiteDataReader = Cmd.ExecuteReader(CommandBehavior.SequentialAccess)
         Dr.Read()
-        If Not Dr.HasRows Then Exit Function
+        If Not Dr.HasRows Then
+            Dr.Close()
+            Cmd.Dispose()
+            Exit Function
+        End If
         If Not Dr.Item(1) Is Nothing Then
             ' Called with no buffer, GetBytes returns the blob length, which sizes the array
             ' below.
@@ -216,6 +228,7 @@ Module FileIo
             Dr.GetBytes(1, 0, Bt, 0, CType(byteCount, Int32))
             LoadRtf = System.Text.Encoding.Default.GetString(Bt)
         End If
+        Dr.Close()
         Cmd.Dispose()
     End Function
 
@@ -255,6 +268,7 @@ Module FileIo
             PriorCol = parx.Split(",")
             parx = CType(Dr.Item("Extra"), String)
             Params = parx.Split(",")
+            Dr.Close()
         End If
         Cmd.Dispose()
     End Sub
@@ -301,41 +315,50 @@ Module FileIo
         ' Each row follows the Tasks column order: NodeId, fixid (item tag), line (list index),
         ' text, type, dates, priority, file, link, status, three reminder fields, mark (image
         ' index) and Sticky.
-        For Each r As ListViewItem In Lv.Items
-            Strsql = "INSERT OR REPLACE INTO [Tasks] VALUES ('"
-            Strsql = Strsql & Ky & "','"
-            Strsql = Strsql & r.Tag & "','"
-            Strsql = Strsql & r.Index.ToString() & "','"
-            subst = r.SubItems(1).Text.Replace("'", "''")
-            Strsql = Strsql & subst & "','"
-            subst = r.SubItems(2).Text.Replace("'", "''")
-            Strsql = Strsql & subst & "','"
-            ' RevDate with 0 converts the displayed date to the stored form. LoadTasks converts it
-            ' back with 1.
-            subst = RevDate(r.SubItems(3).Text, 0)
-            Strsql = Strsql & subst & "','"
-            subst = RevDate(r.SubItems(4).Text, 0)
-            Strsql = Strsql & subst & "','"
-            subst = r.SubItems(5).Text.Replace("'", "''")
-            Strsql = Strsql & subst & "','"
-            subst = r.SubItems(6).Text.Replace("'", "''")
-            Strsql = Strsql & subst & "','"
-            subst = r.SubItems(7).Text.Replace("'", "''")
-            ' Checked is stored as the text "True" or "False". LoadTasks turns it back into a
-            ' Boolean.
-            Strsql = Strsql & subst & "','" & r.Checked.ToString() & "','"
-            ' SubItems(8) packs three reminder fields. The first character is remind, the second
-            ' is rembef, and the rest is reminday. For example "1030" becomes "1", "0" and "30".
-            ' The text needs at least two characters.
-            mydata = r.SubItems(8).Text
-            Strsql = Strsql & mydata.Substring(0, 1) & "','"
-            Strsql = Strsql & mydata.Substring(1, 1) & "','"
-            Strsql = Strsql & mydata.Substring(2) & "','"
-            Strsql = Strsql & r.ImageIndex.ToString() & "','"
-            Strsql = Strsql & r.SubItems(1).Tag & "');"
-            Cmd.CommandText = Strsql
+        Try
+            For Each r As ListViewItem In Lv.Items
+                Strsql = "INSERT OR REPLACE INTO [Tasks] VALUES ('"
+                Strsql = Strsql & Ky & "','"
+                Strsql = Strsql & r.Tag & "','"
+                Strsql = Strsql & r.Index.ToString() & "','"
+                subst = r.SubItems(1).Text.Replace("'", "''")
+                Strsql = Strsql & subst & "','"
+                subst = r.SubItems(2).Text.Replace("'", "''")
+                Strsql = Strsql & subst & "','"
+                ' RevDate with 0 converts the displayed date to the stored form. LoadTasks converts it
+                ' back with 1.
+                subst = RevDate(r.SubItems(3).Text, 0)
+                Strsql = Strsql & subst & "','"
+                subst = RevDate(r.SubItems(4).Text, 0)
+                Strsql = Strsql & subst & "','"
+                subst = r.SubItems(5).Text.Replace("'", "''")
+                Strsql = Strsql & subst & "','"
+                subst = r.SubItems(6).Text.Replace("'", "''")
+                Strsql = Strsql & subst & "','"
+                subst = r.SubItems(7).Text.Replace("'", "''")
+                ' Checked is stored as the text "True" or "False". LoadTasks turns it back into a
+                ' Boolean.
+                Strsql = Strsql & subst & "','" & r.Checked.ToString() & "','"
+                ' SubItems(8) packs three reminder fields. The first character is remind, the second
+                ' is rembef, and the rest is reminday. For example "1030" becomes "1", "0" and "30".
+                ' The text needs at least two characters.
+                mydata = r.SubItems(8).Text
+                Strsql = Strsql & mydata.Substring(0, 1) & "','"
+                Strsql = Strsql & mydata.Substring(1, 1) & "','"
+                Strsql = Strsql & mydata.Substring(2) & "','"
+                Strsql = Strsql & r.ImageIndex.ToString() & "','"
+                Strsql = Strsql & r.SubItems(1).Tag & "');"
+                Cmd.CommandText = Strsql
+                Cmd.ExecuteNonQuery()
+            Next
+        Catch
+            ' A failed insert rolls the node's rows back to what they were, so the next save can
+            ' begin its own transaction.
+            Cmd.CommandText = "ROLLBACK TRANSACTION;"
             Cmd.ExecuteNonQuery()
-        Next
+            Cmd.Dispose()
+            Throw
+        End Try
         Cmd.CommandText = "COMMIT TRANSACTION;"
         Cmd.ExecuteNonQuery()
         Cmd.Dispose()
@@ -357,6 +380,7 @@ Module FileIo
         If Not MainForm.Lv.FocusedItem Is Nothing Then idx = MainForm.Lv.FocusedItem.Index
 
         If Not Dr.HasRows Then
+            Dr.Close()
             Cmd.Dispose()
             MainForm.Koteret.Text = "מציג " & MainForm.Tv.SelectedNode.FullPath & " - אין משימות, לחץ על הוספת משימה למשימה חדשה"
             Exit Sub

@@ -33,6 +33,7 @@ Public Class searchfrm
                 End If
             End If
         End If
+        DtRd.Close()
         Cmd.Dispose()
     End Sub
     Private Sub Ok_Click(sender As Object, e As EventArgs) Handles Ok.Click
@@ -93,6 +94,7 @@ Public Class searchfrm
                 End If
             End If
         End While
+        DtRd.Close()
         rt.Dispose()
         Cmd.Dispose()
         Found.Text = "נמצאו : " & cnt.ToString & " משימות"
@@ -112,6 +114,8 @@ Public Class searchfrm
     End Sub
 
     Private Sub Lv_DoubleClick(sender As Object, e As EventArgs) Handles Lv.DoubleClick
+        ' A task whose branch is not in the tree has no node key to go to.
+        If Lv.FocusedItem.SubItems.Count < 3 Then Exit Sub
         Dim s As String = Lv.FocusedItem.SubItems(2).Text
         Dim fnd = MainForm.Tv.Nodes.Find(s, True).First
         MainForm.Tv.SelectedNode = fnd

@@ -12,6 +12,7 @@ Public Class MainFormTests
         m.Tv.Nodes(0).Nodes(1).Text = "שני"
         savenodes(m.Tv.Nodes)
         m = Restart()
+        Assert.Equal(IO.Path.Combine(Folder, "Gtd"), m.DbName)
         Assert.Equal({"1", "2"}, m.Tv.Nodes.Cast(Of TreeNode).Select(Function(n) n.Name))
         Assert.Equal({"3", "4"}, m.Tv.Nodes(0).Nodes.Cast(Of TreeNode).Select(Function(n) n.Name))
         Assert.Equal("ענף חדש\שני", m.Tv.Nodes(0).Nodes(1).FullPath)
@@ -46,6 +47,12 @@ Public Class MainFormTests
         Assert.False(t.Checked)
         Assert.True(m.Lv.Items(1).Checked)
         Assert.NotEqual(t.Tag, m.Lv.Items(1).Tag)
+        ' A save that fails keeps the rows it would replace, and the next save works.
+        t.SubItems(8).Text = "1"
+        Assert.Throws(Of ArgumentOutOfRangeException)(Sub() SaveLvItems(m.Tv.SelectedNode.Name, m.Lv))
+        Assert.Equal(2L, Count("Tasks"))
+        t.SubItems(8).Text = "1112"
+        SaveLvItems(m.Tv.SelectedNode.Name, m.Lv)
     End Sub
 
     <Fact>

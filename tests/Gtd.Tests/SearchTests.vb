@@ -33,5 +33,11 @@ Public Class SearchTests
         s = Search("")
         Assert.Equal(0, s.Lv.Items.Count)
         Assert.False(s.Found.Visible)
+        ' A hit whose branch is not in the tree has nowhere to go: a double-click leaves it listed.
+        m.Tv.Nodes(1).Remove()
+        s = Search("there")
+        s.Lv.Items(0).Focused = True
+        GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(s.Lv, {EventArgs.Empty})
+        Assert.True(s.Visible)
     End Sub
 End Class

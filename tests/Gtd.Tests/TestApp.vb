@@ -8,12 +8,12 @@ Imports System.Data.SQLite
 ''' folder, and adds tasks as MainForm does on TaskEdit's OK.
 ''' </summary>
 Module TestApp
-    Private Folder As String
+    Public Folder As String
 
     Function StartNew() As MainForm
         Folder = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
         IO.Directory.CreateDirectory(Folder)
-        IO.File.WriteAllText(IO.Path.Combine(Folder, "Gtd"), "")
+        IO.File.WriteAllText(IO.Path.Combine(Folder, "Gtd.Db"), "")
         Return Restart()
     End Function
 
@@ -22,10 +22,6 @@ Module TestApp
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             f.Close()
         Next
-        ' FileIo leaves some readers open: until they are finalized the closed connection keeps a
-        ' lock on the file.
-        GC.Collect()
-        GC.WaitForPendingFinalizers()
         Dim m As MainForm = Gtd.My.MyProject.Forms.MainForm
         m.DbName = IO.Path.Combine(Folder, "Gtd")
         m.Show()
