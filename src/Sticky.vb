@@ -13,38 +13,38 @@ Public Class Sticky
 
     Private Sub KotKot_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles kotkot.MouseDown
         Utils.ReleaseCapture()
-        ' 161 and 2 are the Win32 non-client button-down message and caption hit-test, so dragging
-        ' the label moves the borderless window.
-        Utils.SendMessageW(Me.Handle, 161, 2, 0)
+        ' A non-client button-down on the caption, so dragging the label moves the borderless
+        ' window.
+        Utils.SendMessageW(Me.Handle, WM_NCLBUTTONDOWN, HTCAPTION, 0)
     End Sub
 
     Private Sub Sticky_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
         Dim BorderWidth As Integer = 10
-        ' The top band is 5 px and the bottom and sides are 10 px. Sticky_MouseMove uses the same
-        ' bands, so change both together.
+        ' The top band is 5 px and the bottom and sides are BorderWidth. Sticky_MouseMove uses the
+        ' same bands, so change both together.
         If e.Y <= 5 Then
-            If e.X <= 10 Then
-                StartResize(14, 0)
-            ElseIf e.X >= Me.Width - 10 Then
-                StartResize(13, 0)
+            If e.X <= BorderWidth Then
+                StartResize(HTTOPRIGHT, 0)
+            ElseIf e.X >= Me.Width - BorderWidth Then
+                StartResize(HTTOPLEFT, 0)
             Else
-                StartResize(12, 0)
+                StartResize(HTTOP, 0)
             End If
-        ElseIf e.Y >= Me.Height - 10 Then
-            If e.X <= 10 Then
-                StartResize(17, 0)
-            ElseIf e.X >= Me.Width - 10 Then
-                StartResize(16, 0)
+        ElseIf e.Y >= Me.Height - BorderWidth Then
+            If e.X <= BorderWidth Then
+                StartResize(HTBOTTOMRIGHT, 0)
+            ElseIf e.X >= Me.Width - BorderWidth Then
+                StartResize(HTBOTTOMLEFT, 0)
             Else
-                StartResize(15, 0)
+                StartResize(HTBOTTOM, 0)
             End If
         Else
-            ' Codes 10 to 17 are Win32 hit-test values. With RightToLeftLayout a small e.X is the
-            ' right edge on screen, so it maps to 11, the right border.
-            If e.X <= 10 Then
-                StartResize(11, 0)
-            ElseIf e.X >= Me.Width - 10 Then
-                StartResize(10, 0)
+            ' With RightToLeftLayout a small e.X is the right edge on screen, so it maps to HTRIGHT,
+            ' the right border.
+            If e.X <= BorderWidth Then
+                StartResize(HTRIGHT, 0)
+            ElseIf e.X >= Me.Width - BorderWidth Then
+                StartResize(HTLEFT, 0)
             End If
         End If
     End Sub
@@ -52,7 +52,7 @@ Public Class Sticky
 
     Private Sub StartResize(ByVal ht As Integer, ByVal lparam As Integer)
         Utils.ReleaseCapture()
-        Utils.SendMessageW(Me.Handle, 161, ht, lparam)
+        Utils.SendMessageW(Me.Handle, WM_NCLBUTTONDOWN, ht, lparam)
     End Sub
 
 
@@ -61,25 +61,25 @@ Public Class Sticky
         ' The middle area matches no band and keeps this default.
         Me.Cursor = Cursors.Default
         If e.Y <= 5 Then
-            If e.X <= 10 Then
+            If e.X <= BorderWidth Then
                 Me.Cursor = Cursors.SizeNESW
-            ElseIf e.X >= Me.Width - 10 Then
+            ElseIf e.X >= Me.Width - BorderWidth Then
                 Me.Cursor = Cursors.SizeNWSE
             Else
                 Me.Cursor = Cursors.SizeNS
             End If
-        ElseIf e.Y >= Me.Height - 10 Then
-            If e.X <= 10 Then
+        ElseIf e.Y >= Me.Height - BorderWidth Then
+            If e.X <= BorderWidth Then
                 Me.Cursor = Cursors.SizeNWSE
-            ElseIf e.X >= Me.Width - 10 Then
+            ElseIf e.X >= Me.Width - BorderWidth Then
                 Me.Cursor = Cursors.SizeNESW
             Else
                 Me.Cursor = Cursors.SizeNS
             End If
         Else
-            If e.X <= 10 Then
+            If e.X <= BorderWidth Then
                 Me.Cursor = Cursors.SizeWE
-            ElseIf e.X >= Me.Width - 10 Then
+            ElseIf e.X >= Me.Width - BorderWidth Then
                 Me.Cursor = Cursors.SizeWE
             End If
         End If
