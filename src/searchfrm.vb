@@ -26,7 +26,7 @@ Public Class searchfrm
         If DtRd.HasRows AndAlso (Not CurView.Checked OrElse DtRd("NodeId") = MainForm.Tv.SelectedNode.Name) Then
             If DtRd(1) IsNot Nothing Then
                 Lv.Items.Add(DtRd("Text"))
-                Dim fnd = MainForm.Tv.Nodes.Find((DtRd("NodeId")), True)
+                Dim fnd = MainForm.Tv.Nodes.Find(DtRd("NodeId"), True)
                 If fnd.Length Then
                     Lv.Items(cnt).SubItems.Add(fnd(0).FullPath)
                     Lv.Items(cnt).SubItems.Add(fnd(0).Name)
@@ -55,7 +55,7 @@ Public Class searchfrm
                 ' and needs a selected node.
                 If DtRd("NodeId") = MainForm.Tv.SelectedNode.Name Then
                     Lv.Items.Add(DtRd("Text"))
-                    Dim fnd = MainForm.Tv.Nodes.Find((DtRd("NodeId")), True)
+                    Dim fnd = MainForm.Tv.Nodes.Find(DtRd("NodeId"), True)
                     If fnd.Length Then
                         ' Indexing by cnt requires cnt to equal the number of items already added.
                         Lv.Items(cnt).SubItems.Add(fnd(0).FullPath)
@@ -67,7 +67,7 @@ Public Class searchfrm
                 End If
             Else
                 Lv.Items.Add(DtRd("Text"))
-                Dim fnd = MainForm.Tv.Nodes.Find((DtRd("NodeId")), True)
+                Dim fnd = MainForm.Tv.Nodes.Find(DtRd("NodeId"), True)
                 If fnd.Length Then
                     Lv.Items(cnt).SubItems.Add(fnd(0).FullPath)
                     Lv.Items(cnt).SubItems.Add(fnd(0).Name)
