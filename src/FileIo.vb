@@ -1,8 +1,6 @@
 Option Compare Text
 
-Imports System.ComponentModel.Design
 Imports System.Data.SQLite
-Imports System.Text
 
 ''' <summary>
 ''' Shared database connection and settings lists used by the whole program. OpenIt must run before
@@ -99,8 +97,6 @@ Module FileIo
     ''' nodes are inserted again.
     ''' </summary>
     Sub savenodes(ByVal nodes As TreeNodeCollection)
-        Dim Strsql As String
-
         MainForm.Buzy = True
         Dim Cmd As SQLiteCommand
         Cmd = New SQLiteCommand(MyCon)
@@ -166,12 +162,12 @@ Module FileIo
         Using (Dr)
             While Dr.Read()
                 newItem = New TreeNode
-                newItem.Text = CType(Dr.Item("Nodetext"), String)
-                newItem.ImageIndex = CType(Dr.Item("PicId"), Integer)
-                newItem.SelectedImageIndex = CType(Dr.Item("PicId"), Integer)
+                newItem.Text = Dr.Item("Nodetext")
+                newItem.ImageIndex = Dr.Item("PicId")
+                newItem.SelectedImageIndex = Dr.Item("PicId")
                 newItem.Tag = Dr.Item("NodeType").ToString
                 newItem.Name = Dr.Item("NodeId").ToString
-                parid = CType(Dr.Item("ParentId"), Integer)
+                parid = Dr.Item("ParentId")
                 If parid = -1 Then
                     MainForm.Tv.Nodes.Add(newItem)
                     MainForm.Tv.SelectedNode = newItem
@@ -224,8 +220,8 @@ Module FileIo
             ' Called with no buffer, GetBytes returns the blob length, which sizes the array
             ' below.
             Dim byteCount As Long = Dr.GetBytes(Dr.GetOrdinal("Text"), 0, Bt, 0, 0)
-            ReDim Bt(0 To CType(byteCount, Int32) - 1)
-            Dr.GetBytes(1, 0, Bt, 0, CType(byteCount, Int32))
+            ReDim Bt(0 To byteCount - 1)
+            Dr.GetBytes(1, 0, Bt, 0, byteCount)
             LoadRtf = System.Text.Encoding.Default.GetString(Bt)
         End If
         Dr.Close()
@@ -258,15 +254,15 @@ Module FileIo
             parx = "0,0,0,0,0,0,0,0"
             Params = parx.Split(",")
         Else
-            parx = CType(Dr.Item("Priority"), String)
+            parx = Dr.Item("Priority")
             Prior = parx.Split(",")
-            parx = CType(Dr.Item("Types"), String)
+            parx = Dr.Item("Types")
             Types = parx.Split(",")
-            parx = CType(Dr.Item("TypeCol"), String)
+            parx = Dr.Item("TypeCol")
             TypeCol = parx.Split(",")
-            parx = CType(Dr.Item("PriorCol"), String)
+            parx = Dr.Item("PriorCol")
             PriorCol = parx.Split(",")
-            parx = CType(Dr.Item("Extra"), String)
+            parx = Dr.Item("Extra")
             Params = parx.Split(",")
             Dr.Close()
         End If
@@ -392,14 +388,12 @@ Module FileIo
                 ' Eight blank subitems are added so SubItems(1) to (8) exist before SetlvItem
                 ' writes them.
                 MainForm.Lv.Items.Add(" ", cnt)
-                Dim i3 As Integer = 1
-                Do
+                For i As Integer = 1 To 8
                     MainForm.Lv.Items(cnt).SubItems.Add(" ")
-                    i3 += 1
-                Loop Until i3 > 8
+                Next
 
-                SetlvItem(cnt, stat, CType(Dr.Item("Text"), String), CType(Dr.Item("Type"), String), RevDate(CType(Dr.Item("s_date"), String), 1), RevDate(CType(Dr.Item("E_date"), String), 1), CType(Dr.Item("Prior"), String), CType(Dr.Item("File"), String), CType(Dr.Item("Link"), String),
-                          Dr.Item("Remind") & Dr.Item("RemBef") & Dr.Item("ReminDay"), CType(Dr.Item("Mark"), String), CType(Dr.Item("Fixid"), String), Dr.Item("Sticky"))
+                SetlvItem(cnt, stat, Dr.Item("Text"), Dr.Item("Type"), RevDate(Dr.Item("s_date"), 1), RevDate(Dr.Item("E_date"), 1), Dr.Item("Prior"), Dr.Item("File"), Dr.Item("Link"),
+                          Dr.Item("Remind") & Dr.Item("RemBef") & Dr.Item("ReminDay"), Dr.Item("Mark"), Dr.Item("Fixid"), Dr.Item("Sticky"))
                 cnt += 1
             End While
         End Using
@@ -456,18 +450,14 @@ Module FileIo
             ' column, and above 1 is the whole row. Priority is applied after type, so it wins
             ' when both apply. A type or priority that is no longer in its table gets no colour.
             If tp1 > -1 AndAlso CType(Params(0), Boolean) AndAlso CType(Params(2), Integer) > 1 Then
-                Dim i2 As Integer = 0
-                Do
-                    MainForm.Lv.Items(Ln).SubItems(i2).BackColor = ColorTranslator.FromHtml(TypeCol(tp1))
-                    i2 += 1
-                Loop Until i2 > 8
+                For i As Integer = 0 To 8
+                    MainForm.Lv.Items(Ln).SubItems(i).BackColor = ColorTranslator.FromHtml(TypeCol(tp1))
+                Next
             End If
             If pr1 > -1 AndAlso CType(Params(3), Boolean) AndAlso CType(Params(5), Integer) > 1 Then
-                Dim i4 As Integer = 0
-                Do
-                    MainForm.Lv.Items(Ln).SubItems(i4).BackColor = ColorTranslator.FromHtml(PriorCol(pr1))
-                    i4 += 1
-                Loop Until i4 > 8
+                For i As Integer = 0 To 8
+                    MainForm.Lv.Items(Ln).SubItems(i).BackColor = ColorTranslator.FromHtml(PriorCol(pr1))
+                Next
             End If
 
             If tp1 > -1 AndAlso CType(Params(0), Boolean) AndAlso CType(Params(2), Integer) = 0 Then MainForm.Lv.Items(Ln).SubItems(2).BackColor = ColorTranslator.FromHtml(TypeCol(tp1))
