@@ -405,7 +405,7 @@ Module FileIo
             If Not MainForm.Tv.SelectedNode Is Nothing Then MainForm.RText.Rtf = LoadRtf(MainForm.Lv.Items(idx).Tag)
         End If
         MainForm.Koteret.Text = "מציג " & MainForm.Tv.SelectedNode.FullPath & " - קיימות " & cnt.ToString() & " משימות"
-        MainForm.SuMrerize()
+        MainForm.Summarize()
     End Sub
 
     Sub SetlvItem(ByVal Ln As Integer, ByVal Stat As Integer, ByVal Text As String, ByVal Tp As String, ByVal sdate As String, ByVal edate As String, ByVal prio As String,

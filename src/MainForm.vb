@@ -134,7 +134,7 @@ Public Class MainForm
     End Sub
 
     ' The status line: the shown branch's counts of open, done and overdue tasks.
-    Sub SuMrerize()
+    Sub Summarize()
         Dim Opened, Done, Late As Integer
         Dim td As String = RevDate(DateTime.Today().ToString(), 0)
         For Each r As ListViewItem In Lv.Items
@@ -235,7 +235,7 @@ Public Class MainForm
                   r.SubItems(6).Text, r.SubItems(7).Text, r.SubItems(8).Text, r.ImageIndex, r.Tag, r.SubItems(1).Tag)
         SaveLvItems(Tv.SelectedNode.Name, Lv)
         Buzy = False
-        SuMrerize()
+        Summarize()
     End Sub
 
     ' A double-click opens the task for editing and leaves its check box as it was.
